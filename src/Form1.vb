@@ -170,7 +170,7 @@ Public Class Form1
                 .LogLevel = Awesomium.Core.LogLevel.Verbose _
             })
         End If
-        home = "file:///" + System.IO.Path.Combine(Application.StartupPath, "Assets/index.html")
+        home = New Uri(System.IO.Path.Combine(Application.StartupPath, "Assets/index.html")).AbsoluteUri
         browser.Source = New Uri(home)
         lblTitle.Text = Application.ProductName + "  " + Application.ProductVersion.Substring(0, 5)
         ' Starts maximized. This stores the designer size as the bounds to restore.

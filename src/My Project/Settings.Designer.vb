@@ -1,0 +1,48 @@
+Namespace My
+
+    <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        ''' <summary>Registration code typed into frmLicense.</summary>
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property LicenseKey() As String
+            Get
+                Return CType(Me("LicenseKey"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("LicenseKey") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public Property UserName() As String
+            Get
+                Return CType(Me("UserName"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("UserName") = value
+            End Set
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.net.galnolor.amblyopia.My.MySettings
+            Get
+                Return Global.net.galnolor.amblyopia.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
