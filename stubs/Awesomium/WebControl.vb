@@ -2,8 +2,6 @@
 ' which is a native Windows renderer. It renders no web page: it paints the address, a file page's
 ' <title> and the last script's result, and runs the few script forms that ExecuteJavascriptWithResult
 ' names, typed into a one-line box at its bottom or handed in by the program.
-Imports Awesomium.Core
-
 Namespace Awesomium.Windows.Forms
 
     ''' <summary>Holds the session's settings and views; the stand-in only keeps them.</summary>
