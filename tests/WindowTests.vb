@@ -45,6 +45,34 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub DraggingTheRightEdgeSizesAndDraggingTheTitleMovesTheWindow()
+        Using f As Form1 = ShowForm1()
+            f.btnMax.PerformClick()
+            Wait(300)
+            Dim before As Rectangle = f.Bounds
+            Drag(f.sizeRight1, 60, 0)
+            Assert.Equal(New Rectangle(before.X, before.Y, before.Width + 60, before.Height), f.Bounds)
+
+            Drag(f.lblTitle, -40, 30)
+            Assert.Equal(New Rectangle(before.X - 40, before.Y + 30, before.Width + 60, before.Height), f.Bounds)
+            Assert.Equal("1", f.btnMax.Text)
+        End Using
+    End Sub
+
+    ''' <summary>Presses button 1 on the control's middle, moves the pointer by (dx, dy) and lets go, as a person would.</summary>
+    Private Sub Drag(ByVal target As Control, ByVal dx As Integer, ByVal dy As Integer)
+        Dim start As Point = target.PointToScreen(New Point(target.Width \ 2, target.Height \ 2))
+        Dim script As String = String.Format("mousemove {0} {1} mousedown 1 sleep 0.3 mousemove {2} {3} sleep 0.3 mousemove {4} {5} sleep 0.3 mouseup 1",
+                                             start.X, start.Y, start.X + dx \ 2, start.Y + dy \ 2, start.X + dx, start.Y + dy)
+        Using xdotool As Process = Process.Start("xdotool", script)
+            Do
+                Wait(100)
+            Loop Until xdotool.HasExited
+        End Using
+        Wait(300)
+    End Sub
+
+    <Fact>
     Public Sub MinimizesAndCloses()
         Dim f As Form1 = ShowForm1()
         f.btnMin.PerformClick()
