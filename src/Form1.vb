@@ -239,6 +239,7 @@ Public Class Form1
             ' With no adapter address the field shows just "MC".
             f.TextBox2.Text = "MC" & getMacAddress()
             f.ShowDialog()
+            f.Dispose()
             ' Logs only whether a key is stored, never the key itself.
             Console.WriteLine("server regcode.." & If(String.IsNullOrEmpty(My.Settings.LicenseKey), "", "****"))
         Catch
@@ -273,9 +274,8 @@ Public Class Form1
 
     Private Sub Awesomium_Windows_Forms_WebControl_AddressChanged(ByVal sender As Object, ByVal e As UrlEventArgs) Handles browser.AddressChanged
         If e.Url.AbsoluteUri.IndexOf("http://www.evlevia.com/bdsocial/cordova.html") >= 0 Then
-            ' Reloads the local home page, keeping the text between the first and second '#'. The
-            ' matched URL must contain a '#'.
-            browser.Source = New Uri(home + "#" + e.Url.AbsoluteUri.Split(New Char() {"#"})(1))
+            ' Reloads the local home page, keeping the text between the first and second '#', if any.
+            browser.Source = New Uri(home + "#" + e.Url.AbsoluteUri.Split(New Char() {"#"}).ElementAtOrDefault(1))
         End If
 
     End Sub

@@ -64,6 +64,9 @@ Public Class PageTests
             Dim home As String = browser.Source.AbsoluteUri
             browser.Source = New Uri("http://www.evlevia.com/bdsocial/cordova.html#x=1")
             Assert.Equal(home & "#x=1", browser.Source.AbsoluteUri)
+            ' With no fragment, the start page itself.
+            browser.Source = New Uri("http://www.evlevia.com/bdsocial/cordova.html")
+            Assert.Equal(home, browser.Source.GetLeftPart(UriPartial.Query))
             ' Any other address stays where it is.
             browser.Source = New Uri("http://www.evlevia.com/other.html#x=1")
             Assert.Equal("http://www.evlevia.com/other.html#x=1", browser.Source.AbsoluteUri)
