@@ -196,7 +196,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Function JSHandler(ByVal args As JSValue()) As String
+    Private Function CallCode(ByVal args As JSValue()) As String
         Try
             ' Bound with Bind rather than BindAsync because the page needs the return value.
             ' Returns "" when no address is found or on any failure.
@@ -206,14 +206,14 @@ Public Class Form1
         Return ""
     End Function
 
-    Private Sub JSHandler2(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
+    Private Sub CallReload(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
         Try
             browser.Reload(True)
         Catch
         End Try
     End Sub
 
-    Private Sub JSHandler3(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
+    Private Sub CallNavigate(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
         Try
             Dim target As Uri = Nothing
             ' Only absolute http or https URLs are handed to the shell. A missing or malformed
@@ -226,14 +226,14 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub JSHandler4(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
+    Private Sub CallRender(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
         Try
             browser.ExecuteJavascript("app.renderInto('main');")
         Catch
         End Try
     End Sub
 
-    Private Sub JSHandler5(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
+    Private Sub CallLicense(ByVal sender As Object, ByVal args As JavascriptMethodEventArgs)
         Try
             Dim f = New frmLicense()
             ' With no adapter address the field shows just "MC".
@@ -259,12 +259,12 @@ Public Class Form1
         Try
             ' Page script reaches these methods as winObj.callCode() and so on.
             Using window As JSObject = browser.CreateGlobalJavascriptObject("winObj")
-                window.BindAsync("callRender", AddressOf JSHandler4)
-                window.Bind("callCode", AddressOf JSHandler)
-                window.BindAsync("callReload", AddressOf JSHandler2)
-                window.BindAsync("callNavigate", AddressOf JSHandler3)
+                window.BindAsync("callRender", AddressOf CallRender)
+                window.Bind("callCode", AddressOf CallCode)
+                window.BindAsync("callReload", AddressOf CallReload)
+                window.BindAsync("callNavigate", AddressOf CallNavigate)
                 window.BindAsync("callVersion", AddressOf CallVersion)
-                window.BindAsync("callLicense", AddressOf JSHandler5)
+                window.BindAsync("callLicense", AddressOf CallLicense)
             End Using
 
         Catch ex As Exception
