@@ -177,7 +177,7 @@ Public Class Form1
         btnMax.PerformClick()
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTitle.Click
+    Private Sub lblTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblTitle.Click
         btnMax.PerformClick()
     End Sub
 
@@ -249,13 +249,13 @@ Public Class Form1
     Private Sub browser_DocumentReady(ByVal sender As Object, ByVal e As UrlEventArgs) Handles browser.DocumentReady
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_ShowContextMenu(ByVal sender As Object, ByVal e As ContextMenuEventArgs) Handles browser.ShowContextMenu
+    Private Sub browser_ShowContextMenu(ByVal sender As Object, ByVal e As ContextMenuEventArgs) Handles browser.ShowContextMenu
         ' Suppresses the browser's own context menu.
         e.Handled = True
 
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_NativeViewInitialized(ByVal sender As Object, ByVal e As WebViewEventArgs) Handles browser.NativeViewInitialized
+    Private Sub browser_NativeViewInitialized(ByVal sender As Object, ByVal e As WebViewEventArgs) Handles browser.NativeViewInitialized
         Try
             ' Page script reaches these methods as winObj.callCode() and so on.
             Using window As JSObject = browser.CreateGlobalJavascriptObject("winObj")
@@ -272,7 +272,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_AddressChanged(ByVal sender As Object, ByVal e As UrlEventArgs) Handles browser.AddressChanged
+    Private Sub browser_AddressChanged(ByVal sender As Object, ByVal e As UrlEventArgs) Handles browser.AddressChanged
         If e.Url.AbsoluteUri.IndexOf("http://www.evlevia.com/bdsocial/cordova.html") >= 0 Then
             ' Reloads the local home page, keeping the text between the first and second '#', if any.
             browser.Source = New Uri(home + "#" + e.Url.AbsoluteUri.Split(New Char() {"#"}).ElementAtOrDefault(1))
@@ -280,7 +280,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Awesomium_Windows_Forms_WebControl_ConsoleMessage(ByVal sender As Object, ByVal e As ConsoleMessageEventArgs) Handles browser.ConsoleMessage
+    Private Sub browser_ConsoleMessage(ByVal sender As Object, ByVal e As ConsoleMessageEventArgs) Handles browser.ConsoleMessage
         Console.WriteLine(e.Message)
     End Sub
 
