@@ -46,14 +46,14 @@ Partial Class Form1
         Me.sizeUp2 = New System.Windows.Forms.Panel()
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.appIcon = New System.Windows.Forms.PictureBox()
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.btnHome = New System.Windows.Forms.PictureBox()
         Me.WebSessionProvider1 = New Awesomium.Windows.Forms.WebSessionProvider(Me.components)
         Me.mainLayout.SuspendLayout()
         Me.mainPanel.SuspendLayout()
         Me.topPanel.SuspendLayout()
         Me.titlePanel.SuspendLayout()
         CType(Me.appIcon, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.btnHome, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'mainLayout
@@ -216,7 +216,7 @@ Partial Class Form1
         Me.topPanel.Controls.Add(Me.btnMin, 4, 0)
         Me.topPanel.Controls.Add(Me.titlePanel, 2, 0)
         Me.topPanel.Controls.Add(Me.appIcon, 1, 1)
-        Me.topPanel.Controls.Add(Me.PictureBox1, 3, 0)
+        Me.topPanel.Controls.Add(Me.btnHome, 3, 0)
         Me.topPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.topPanel.Font = New System.Drawing.Font("Marlett", 8.0!)
         Me.topPanel.Location = New System.Drawing.Point(8, 0)
@@ -341,17 +341,17 @@ Partial Class Form1
         Me.appIcon.TabIndex = 5
         Me.appIcon.TabStop = False
         '
-        'PictureBox1
+        'btnHome
         '
-        Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PictureBox1.Image = My.Resources.Resources.reload
-        Me.PictureBox1.Location = New System.Drawing.Point(887, 3)
-        Me.PictureBox1.Name = "PictureBox1"
-        Me.topPanel.SetRowSpan(Me.PictureBox1, 2)
-        Me.PictureBox1.Size = New System.Drawing.Size(24, 17)
-        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.PictureBox1.TabIndex = 11
-        Me.PictureBox1.TabStop = False
+        Me.btnHome.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.btnHome.Image = My.Resources.Resources.reload
+        Me.btnHome.Location = New System.Drawing.Point(887, 3)
+        Me.btnHome.Name = "btnHome"
+        Me.topPanel.SetRowSpan(Me.btnHome, 2)
+        Me.btnHome.Size = New System.Drawing.Size(24, 17)
+        Me.btnHome.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.btnHome.TabIndex = 11
+        Me.btnHome.TabStop = False
         '
         'WebSessionProvider1
         '
@@ -390,7 +390,7 @@ Partial Class Form1
         Me.titlePanel.ResumeLayout(False)
         Me.titlePanel.PerformLayout()
         CType(Me.appIcon, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.btnHome, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
@@ -416,6 +416,6 @@ Partial Class Form1
     Friend WithEvents sizeUp1 As System.Windows.Forms.Panel
     Friend WithEvents WebSessionProvider1 As Awesomium.Windows.Forms.WebSessionProvider
     Private WithEvents browser As Awesomium.Windows.Forms.WebControl
-    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHome As System.Windows.Forms.PictureBox
 
 End Class

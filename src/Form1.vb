@@ -149,7 +149,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub btnHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub btnHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHome.Click
         browser.Source = New Uri(home)
     End Sub
 

@@ -7,7 +7,7 @@ Public Class PageTests
             Dim browser As WebControl = BrowserOf(f)
             Dim home As Uri = browser.Source
             browser.Source = New Uri("about:blank")
-            Raise(f.PictureBox1, "OnClick", EventArgs.Empty)
+            Raise(f.btnHome, "OnClick", EventArgs.Empty)
             Assert.Equal(home, browser.Source)
         End Using
     End Sub
