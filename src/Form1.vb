@@ -1,8 +1,5 @@
-Imports System.Drawing.Drawing2D, System.Runtime.InteropServices, Awesomium.Core
-Imports Awesomium.Windows.Forms, System.IO
-Imports System.Security.Permissions
-Imports System.Security.Cryptography
-Imports System.Net.Dns
+Imports Awesomium.Core
+Imports Awesomium.Windows.Forms
 Imports System.Net.NetworkInformation
 
 
