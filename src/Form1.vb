@@ -156,7 +156,7 @@ Public Class Form1
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
-        WebSessionProvider1.DataPath = (System.IO.Path.Combine(Application.StartupPath, "Cache"))
+        WebSessionProvider1.DataPath = System.IO.Path.Combine(Application.StartupPath, "Cache")
 
     End Sub
 
