@@ -1,4 +1,4 @@
-''' <summary>The jobs that the start page and the browser reach through winObj and the browser's events.</summary>
+''' <summary>What the start page and the browser reach through winObj and the browser's events.</summary>
 Public Class PageTests
 
     <Fact>
